@@ -1,0 +1,4 @@
+Partial Public Class PMPMain
+    Inherits System.Windows.Forms.Form
+
+End Class

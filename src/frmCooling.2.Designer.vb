@@ -1,0 +1,54 @@
+Partial Class frmCooling
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents FormMenu As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FormStatus As System.Windows.Forms.StatusStrip
+    Friend WithEvents FormMessages As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents panelTop As System.Windows.Forms.Panel
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents groupPublications As System.Windows.Forms.GroupBox
+    Friend WithEvents groupOptions As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdCalculate As System.Windows.Forms.Button
+    Friend WithEvents groupModel As System.Windows.Forms.GroupBox
+    Friend WithEvents panelData As System.Windows.Forms.Panel
+    Friend WithEvents panelParameters As System.Windows.Forms.Panel
+    Friend WithEvents groupInput As System.Windows.Forms.GroupBox
+    Friend WithEvents Publications As System.Windows.Forms.RichTextBox
+    Friend WithEvents cmdPublications As System.Windows.Forms.Button
+    Friend WithEvents UCLNetLabel As System.Windows.Forms.Label
+    Friend WithEvents LCLNetLable As System.Windows.Forms.Label
+    Friend WithEvents MeanNetLabel As System.Windows.Forms.Label
+    Friend WithEvents UCLNet As System.Windows.Forms.TextBox
+    Friend WithEvents LCLNet As System.Windows.Forms.TextBox
+    Friend WithEvents MeanNet As System.Windows.Forms.TextBox
+    Friend WithEvents Microorganism As System.Windows.Forms.Label
+    Friend WithEvents cboSelectModel As System.Windows.Forms.ComboBox
+    Friend WithEvents groupFormat As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdShowTable As System.Windows.Forms.RadioButton
+    Friend WithEvents cmdShowTemp As System.Windows.Forms.RadioButton
+    Friend WithEvents cmdShowChart As System.Windows.Forms.RadioButton
+    Friend WithEvents cmdShow As System.Windows.Forms.Button
+    Friend WithEvents cmdImport As System.Windows.Forms.Button
+    Friend WithEvents FormTooltip As System.Windows.Forms.ToolTip
+    Friend WithEvents CoolingData As System.Windows.Forms.DataGridView
+    Friend WithEvents GapSeparator As System.Windows.Forms.Panel
+    Friend WithEvents PointsPanel As System.Windows.Forms.Panel
+    Friend WithEvents LOGSeriesLabel As System.Windows.Forms.Label
+    Friend WithEvents AdditionalInformation As System.Windows.Forms.RichTextBox
+    Friend WithEvents mnuCalculate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPublications As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuShowTable As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuShowGraph As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDisplayGroup As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ModelData As System.Windows.Forms.DataGridView
+    Friend WithEvents ModelChart As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents colTime As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colTempC As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colTempF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colLog As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colLCL As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colUCL As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class
