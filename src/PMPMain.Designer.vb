@@ -1796,7 +1796,7 @@ Partial Class PMPMain
         '
         Me.mnuSurvivalBrothCultureToolStripMenuItem3.Name = "mnuSurvivalBrothCultureToolStripMenuItem3"
         Me.mnuSurvivalBrothCultureToolStripMenuItem3.Size = New System.Drawing.Size(284, 24)
-        Me.mnuSurvivalBrothCultureToolStripMenuItem3.Tag = "MenuItem163"
+        Me.mnuSurvivalBrothCultureToolStripMenuItem3.Tag = "26"
         Me.mnuSurvivalBrothCultureToolStripMenuItem3.Text = "&Survival (Broth Culture)"
         Me.mnuSurvivalBrothCultureToolStripMenuItem3.ToolTipText = "Survival (Broth Culture) Model"
         '
@@ -1830,7 +1830,7 @@ Partial Class PMPMain
         '
         Me.mnuSpoilageFloraIrradiationChicken.Name = "mnuSpoilageFloraIrradiationChicken"
         Me.mnuSpoilageFloraIrradiationChicken.Size = New System.Drawing.Size(201, 24)
-        Me.mnuSpoilageFloraIrradiationChicken.Tag = "34"
+        Me.mnuSpoilageFloraIrradiationChicken.Tag = "35"
         Me.mnuSpoilageFloraIrradiationChicken.Text = "I&rradiation (Chicken)"
         Me.mnuSpoilageFloraIrradiationChicken.ToolTipText = "Irradiation (Chicken) Model"
         '
@@ -2151,7 +2151,7 @@ Partial Class PMPMain
         '
         Me.tsAGSalmonellaTyphimuriumTemp.Name = "tsAGSalmonellaTyphimuriumTemp"
         Me.tsAGSalmonellaTyphimuriumTemp.Size = New System.Drawing.Size(406, 22)
-        Me.tsAGSalmonellaTyphimuriumTemp.Tag = "10"
+        Me.tsAGSalmonellaTyphimuriumTemp.Tag = "11"
         Me.tsAGSalmonellaTyphimuriumTemp.Text = "Salmonella Typhimurium - Sterile Chicken Breast (Prev. Temp)"
         Me.tsAGSalmonellaTyphimuriumTemp.ToolTipText = "Salmonella Typhimurium - Sterile Chicken Breast (Prev. Temp) Model"
         '
@@ -2159,7 +2159,7 @@ Partial Class PMPMain
         '
         Me.tsAGSalmonellaTyphimuriumNaCl.Name = "tsAGSalmonellaTyphimuriumNaCl"
         Me.tsAGSalmonellaTyphimuriumNaCl.Size = New System.Drawing.Size(406, 22)
-        Me.tsAGSalmonellaTyphimuriumNaCl.Tag = "11"
+        Me.tsAGSalmonellaTyphimuriumNaCl.Tag = "10"
         Me.tsAGSalmonellaTyphimuriumNaCl.Text = "Salmonella typhimurium - Sterile Chicken Breast (Prev. NaCl)"
         Me.tsAGSalmonellaTyphimuriumNaCl.ToolTipText = "Salmonella typhimurium - Sterile Chicken Breast (Prev. NaCl) Model"
         '

@@ -1110,7 +1110,7 @@ Public Class XMLClass
     End Function
 
 
-    Default Public ReadOnly Property ConfigValue(ByVal Key As String) As Boolean
+    Default Public ReadOnly Property Item(ByVal Key As String) As Boolean
         Get
             Dim oNode = (From ls In mXMLDocument.Descendants("Configuration") Select ls).FirstOrDefault
             ' Text converting to 1 gives True and any other number gives False. Non-numeric

@@ -1,4 +1,0 @@
-Partial Public Class PMPMain
-    Inherits System.Windows.Forms.Form
-
-End Class
