@@ -289,8 +289,9 @@ Partial Public Class frmCooling
         ' not converted again.
         If Me.LoadingForm Then Exit Sub
 
-        If Me.CoolingData.IsCurrentRowDirty Then
+        If Me.CoolingData.IsCurrentRowDirty Or Me.CoolingData.IsCurrentCellInEditMode Then
             Me.CoolingData.Rows(e.RowIndex).ErrorText = String.Empty
+            Me.mErrorDetected = False
 
             ' Neighbouring rows are attached so ValidateDatagrid can compare the edited value with
             ' the rows above and below.
@@ -302,33 +303,47 @@ Partial Public Class frmCooling
             Try
                 If VDatagrid.Row = 0 Then
                     VDatagrid.RowBelow = Me.CoolingData.Rows(e.RowIndex + 1)
-                ElseIf VDatagrid.Row = Me.CoolingData.Rows.Count Then
+                ElseIf VDatagrid.Row = Me.CoolingData.Rows.Count - 1 Then
                     VDatagrid.RowAbove = Me.CoolingData.Rows(e.RowIndex - 1)
                 Else
                     VDatagrid.RowBelow = Me.CoolingData.Rows(e.RowIndex + 1)
                     VDatagrid.RowAbove = Me.CoolingData.Rows(e.RowIndex - 1)
                 End If
 
+                ' A time out of order is refused; a value that is not a number throws and is
+                ' refused in the Catch.
+                If Not VDatagrid.ValidateData(e.FormattedValue) Then
+                    Me.CoolingData.Rows(e.RowIndex).ErrorText = VDatagrid.Erorrshow
+                    Me.mErrorDetected = True
+                End If
+
                 If VDatagrid.ColumnName = "celsius" Then
                     Dim MyTemp As Double = CType(e.FormattedValue, Double)
                     Dim MyTempF As Double
 
-                    ' Editing either temperature rewrites the other column as text with two
-                    ' decimals. A value that does not convert to Double throws and is ignored,
-                    ' leaving the other column as it was.
+                    ' Editing either temperature rewrites the other column, rounded to two
+                    ' decimals.
                     MyTempF = ((MyTemp + 40) * 9 / 5) - 40
-                    Me.CoolingData.CurrentRow.Cells("fahrenheit").Value = Format(MyTempF, "#0.00")
+                    Me.CoolingData.CurrentRow.Cells("fahrenheit").Value = CDbl(Format(MyTempF, "#0.00"))
                 ElseIf VDatagrid.ColumnName = "fahrenheit" Then
                     Dim MyTempF As Double = CType(e.FormattedValue, Double)
                     Dim MyTemp As Double
 
                     MyTemp = ((MyTempF + 40) * 5 / 9) - 40
-                    Me.CoolingData.CurrentRow.Cells("celsius").Value = Format(MyTemp, "#0.00")
+                    Me.CoolingData.CurrentRow.Cells("celsius").Value = CDbl(Format(MyTemp, "#0.00"))
                 End If
 
             Catch ex As Exception
-                'Do nothing
+                Me.CoolingData.Rows(e.RowIndex).ErrorText = "Invalid " & VDatagrid.ColumnError & " value! Please enter a number."
+                Me.mErrorDetected = True
             End Try
+
+            ' A refused value keeps the cell in edit and Calculate off until it is valid again.
+            If Me.mErrorDetected Then
+                e.Cancel = True
+                Me.cmdCalculate.Enabled = False
+                Me.mnuCalculate.Enabled = False
+            End If
         End If
     End Sub
 
