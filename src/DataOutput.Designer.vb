@@ -33,7 +33,7 @@ Partial Class DataOutput
         'lblUCL
         '
         Me.lblUCL.BackColor = System.Drawing.Color.LightCyan
-        Me.lblUCL.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblUCL.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblUCL.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblUCL.Location = New System.Drawing.Point(159, 32)
         Me.lblUCL.Name = "lblUCL"
@@ -58,7 +58,7 @@ Partial Class DataOutput
         'lblLCL
         '
         Me.lblLCL.BackColor = System.Drawing.Color.LightCyan
-        Me.lblLCL.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLCL.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblLCL.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblLCL.Location = New System.Drawing.Point(159, 20)
         Me.lblLCL.Name = "lblLCL"
