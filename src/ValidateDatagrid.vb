@@ -45,15 +45,15 @@ Public Class ValidateDatagrid
                     End If
                 Else
                     If Not mRowBelow Is Nothing And mRowAbove Is Nothing Then
-                        If oTemp < mRowBelow.Cells(mColumnName).Value Then
-                            mErorrshow = "Invalid " & ColumnError & " value! Check temperature cannot lesser than next temperature available."
+                        If oTemp > mRowBelow.Cells(mColumnName).Value Then
+                            mErorrshow = "Invalid " & ColumnError & " value! Check temperature cannot greater than next temperature available."
                             Return (False)
                         End If
 
                     Else
                         If Not mRowAbove Is Nothing And mRowBelow Is Nothing Then
-                            If oTemp > mRowAbove.Cells(mColumnName).Value Then
-                                mErorrshow = "Invalid " & ColumnError & " value! Check temperature cannot greater than previous temperature available."
+                            If oTemp < mRowAbove.Cells(mColumnName).Value Then
+                                mErorrshow = "Invalid " & ColumnError & " value! Check temperature cannot lesser than previous temperature available."
                                 Return (False)
                             End If
 
