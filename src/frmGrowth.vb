@@ -728,7 +728,7 @@ Public Class frmGrowth
                         OutputArray.Item(1).LCL = Format(FormConfig.Round(dblLowEGR / 24, 2), "#0.000")
                         OutputArray.Item(1).UCL = Format(FormConfig.Round(dblUpEGR / 24, 2), "#0.000")
                     Case 2021133
-                        OutputArray.Item(1).Val = Format(FormConfig.Round(dblEGR / 24, 2), "#0.000")
+                        OutputArray.Item(1).Val = Format(FormConfig.Round(dblGT / 24, 2), "#0.000")
                         OutputArray.Item(1).LCL = ""
                         OutputArray.Item(1).UCL = ""
                 End Select
