@@ -209,7 +209,7 @@ Partial Public Class PMPMain
     ''' without the mouse on it.
     ''' </summary>
     Private Sub ShowDateTime(ByVal sender As Object, ByVal e As System.EventArgs) Handles PMPTimer.Tick
-        PMPDate.Text = Now.ToLongDateString
+        PMPDate.Text = Now.ToString("d MMMM yyyy")
         PMPTime.Text = Now.ToLongTimeString
         If panelSplash.Visible AndAlso Not PMPSplash.ClientRectangle.Contains(PMPSplash.PointToClient(Cursor.Position)) Then
             FadeAway += 1

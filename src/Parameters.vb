@@ -126,11 +126,11 @@ Public Class Parameters
                 If RetrieveParameterValue("mnuSplashForm") Then
                     PMPMain.mnuSplashForm.Checked = False
                     PMPMain.panelSplash.Visible = False
-                    oXML.UpdataConfiguration("mnuSplashScreen", Convert.ToInt32(False))
+                    oXML.UpdataConfiguration("mnuSplashForm", Convert.ToInt32(False))
                 Else
                     PMPMain.mnuSplashForm.Checked = True
                     PMPMain.panelSplash.Visible = True
-                    oXML.UpdataConfiguration("mnuSplashScreen", Convert.ToInt32(True))
+                    oXML.UpdataConfiguration("mnuSplashForm", Convert.ToInt32(True))
                 End If
             ElseIf CheckBoxName = "PMPToolbar" Then
                 ' The menu and strip are toggled, not set, so they stay in step with the check box
