@@ -50,6 +50,33 @@ Public Class GrowthTests
     End Sub
 #End Region
 
+    ' Every menu and toolbar item of the growth ids opens frmGrowth on its model and calculates.
+    <Fact>
+    Public Sub EveryGrowthItemOpensAndCalculates()
+        UI.Run(Sub()
+                   Dim ids As String() = "0 1 2 3 4 5 6 7 8 9 10 11 12 13 14 15 16 17 18 19 202501 202638 202639 202640 2021133".Split(" "c)
+                   Dim items As New List(Of ToolStripItem)
+                   Dim walk As Action(Of ToolStripItemCollection) = Sub(c)
+                                                                         For Each oItem As ToolStripItem In c
+                                                                             If ids.Contains(CStr(oItem.Tag)) Then items.Add(oItem)
+                                                                             If TypeOf oItem Is ToolStripDropDownItem Then walk(CType(oItem, ToolStripDropDownItem).DropDownItems)
+                                                                         Next
+                                                                     End Sub
+                   For Each oStrip In UI.Main.Controls.OfType(Of ToolStrip) : walk(oStrip.Items) : Next
+                   Assert.Equal(ids.Length * 3, items.Count)
+                   For Each oItem In items
+                       UI.Messages.Clear()
+                       oItem.PerformClick()
+                       Dim f = UI.Main.MdiChildren.OfType(Of frmGrowth).Last
+                       Assert.Equal(CStr(oItem.Tag), f.FormConfig.MenuOption.ID)
+                       f.cmdCalculate.PerformClick()
+                       Assert.True(f.groupModel.Visible AndAlso Outputs(f).All(Function(o) o.Visible AndAlso o.lblVal.Text <> "0"), CStr(oItem.Tag))
+                       Assert.Empty(UI.Messages)
+                       f.Close()
+                   Next
+               End Sub)
+    End Sub
+
     ' Each back-transform: exp (0), 10^ (5), rate (6), anaerobic exp (12).
     <Theory>
     <InlineData("mnuBrothCultureAeromonasHydrophila", "5.0", "4.4", "5.7", "1.5", "24.8")>
