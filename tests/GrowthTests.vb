@@ -43,7 +43,7 @@ Public Class GrowthTests
         Return f
     End Function
     Private Shared Sub CloseAll()
-        For Each oForm In UI.Main.MdiChildren.ToList : oForm.Close() : Next
+        For Each oForm In UI.Main.MdiChildren.OfType(Of frmGrowth).ToList : oForm.Close() : Next
     End Sub
     Private Shared Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
         GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {e})
