@@ -162,12 +162,15 @@ Public Class GrowthTests
     End Sub
 
     <Fact>
-    Public Sub SproutsGenerationTimeInDays()
+    Public Sub SproutsMaximumFollowsInputsAndDaysShowGenerationTime()
         UI.Run(Sub()
                    Dim f As frmGrowth = Calculated("mnuEscherichiaColiO104H43Sprouts")
                    f.cmdSlow.PerformClick()
                    ' 0.3559 h / 24
                    Assert.Equal("0.015", Vals(f)(1))
+                   ' The MPD surface at 35 °C, pH 4.5, aw 0.98 is 8.76, which caps the target.
+                   Inputs(f)(0).nud.Value = 35
+                   Assert.Equal(8.8D, Levels(f)(1).nud.Maximum)
                    CloseAll()
                End Sub)
     End Sub
