@@ -205,15 +205,15 @@ Partial Public Class PMPMain
     End Sub
 
     ''' <summary>
-    ''' Keeps the date and time current, and hides the splash panel after a minute on screen
-    ''' without the mouse on it.
+    ''' Keeps the date and time current, and hides the splash panel after fifteen seconds on
+    ''' screen without the mouse on it.
     ''' </summary>
     Private Sub ShowDateTime(ByVal sender As Object, ByVal e As System.EventArgs) Handles PMPTimer.Tick
         PMPDate.Text = Now.ToString("d MMMM yyyy")
         PMPTime.Text = Now.ToLongTimeString
         If panelSplash.Visible AndAlso Not PMPSplash.ClientRectangle.Contains(PMPSplash.PointToClient(Cursor.Position)) Then
             FadeAway += 1
-            If FadeAway >= 60 Then panelSplash.Visible = False
+            If FadeAway >= 15 Then panelSplash.Visible = False
         End If
     End Sub
 
@@ -303,6 +303,8 @@ Partial Public Class PMPMain
                     bConfigured = oXML.ConfigureForm()
             End Select
             If bConfigured Then
+                ' The splash panel lies above the model windows.
+                panelSplash.Visible = False
                 Call New FormSwitchboard(Me).LoadForm()
                 ' The opened form writes its own text in the status bar; the item's MouseLeave
                 ' puts this back.
