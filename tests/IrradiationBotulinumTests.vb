@@ -15,8 +15,9 @@ Public Class IrradiationBotulinumTests
         Return panel.Controls.OfType(Of PMP.DataInput).ToList
     End Function
 
+    ' Each output is brought to the front as it is added, so the panel holds them last first: take them top down as shown.
     Private Shared Function Outputs(ByVal panel As Control) As List(Of PMP.DataOutput)
-        Return panel.Controls.OfType(Of PMP.DataOutput).ToList
+        Return panel.Controls.OfType(Of PMP.DataOutput).OrderBy(Function(o) o.Top).ToList
     End Function
 
     Private Shared Function Shown(ByVal o As PMP.DataOutput) As String
@@ -122,9 +123,11 @@ Public Class IrradiationBotulinumTests
                    Assert.Equal(k, out(2).Val)
                    Assert.Equal(span, f.FormConfig.PMPTable.Rows.Count)
                    Assert.Equal(span, f.ModelChart.Series(0).Points.Count)
-                   ' The curve reaches half of P at the time to turbidity.
-                   Dim half = f.FormConfig.PMPTable.Rows(If(id = "37", 4, 22))("colLog")
-                   Assert.InRange(CDbl(half), CDbl(p) / 2 - 0.05, CDbl(p) / 2 + 0.05)
+                   ' The curve reaches half of P at the time to turbidity; the lower band takes the
+                   ' upper time limit (later turbidity, lower probability), the upper band the lower.
+                   Dim row = f.FormConfig.PMPTable.Rows(If(id = "37", 4, 22))
+                   Assert.InRange(CDbl(row("colLog")), CDbl(p) / 2 - 0.05, CDbl(p) / 2 + 0.05)
+                   Assert.True(row("colLCL") < row("colLog") AndAlso row("colLog") < row("colUCL"))
                    f.Close()
                End Sub)
     End Sub
