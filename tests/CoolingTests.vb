@@ -146,10 +146,13 @@ Public Class CoolingTests
                    Assert.Equal("1.46", Calculate(f))
                    Assert.Equal("4.46", Last(f, "colLog"))
                    f.Close()
-                   ' 202503 with inactivation takes off theta(30) t^b, so it grows less than 1.26.
+                   ' 202503 with inactivation (the default) takes off b theta(30) t^(b - 1) per hour at
+                   ' each step's end time t, b = 1/(1 + e^1.0716) = 0.2551, theta(30) = e^(1.3812 +
+                   ' e^-2.7652 (30 - 54.4) - 0.3058) = 0.6307: over 8000 steps of 0.0005 h that sums
+                   ' to 0.820 ln = 0.356 log, so 1.26 becomes 0.90.
                    f = Open("mnuCoolingClostridiumPerfringensBeefCooked")
                    Import(f, Steady("Time,Temp C", 30, 4))
-                   Assert.InRange(CDbl(Calculate(f)), 0, 1.2)
+                   Assert.Equal("0.90", Calculate(f))
                    f.Close()
                End Sub)
     End Sub
