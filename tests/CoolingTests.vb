@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Cooling models (frmCooling) opened from PMPMain's items. Profiles are read through the form's
-''' own Import, the file dialog answered as a user does (file name typed, then Open).
+''' own Import, the file dialog answered as a user does (file name typed, then Open). Each test
+''' reads UI.Main before UI.Run, which waits until the program has started.
 ''' At a constant temperature the equation models reduce to a closed form that is worked by hand:
 ''' growth rate mu is constant, Q = ln q0 + mu t, and while the count stays far below its maximum
 ''' the log10 growth is log10((1 + q0 e^(mu t)) / (1 + q0)).
@@ -27,7 +28,7 @@ Public Class CoolingTests
         f.cmdImport.PerformClick()
     End Sub
 
-    ''' <summary>Five rows at one temperature, hours 0 to 4 * span / 4.</summary>
+    ''' <summary>Five rows at one temperature, evenly spaced from 0 to span hours.</summary>
     Private Shared Function Steady(ByVal header As String, ByVal temp As Double, ByVal span As Double) As String()
         Return {header}.Concat(Enumerable.Range(0, 5).Select(Function(i) (i * span / 4) & "," & temp)).ToArray
     End Function
@@ -119,7 +120,7 @@ Public Class CoolingTests
     End Sub
 
     <Fact>
-    Public Sub ModelInputsAndLimitsChangeTheResult()
+    Public Sub ModelInputsAndLimitsFollowTheirEquations()
         Dim oMain = UI.Main
         UI.Run(Sub()
                    ' 2024321: the limits are growth -/+ 2.32635 e^(-9.3798 + 0.8924 g - 8.5937 g^0.5
