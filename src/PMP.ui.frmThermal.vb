@@ -408,7 +408,7 @@ Public Class frmThermal
             Case 2
                 Select Case intModelID
                     ' Example: an input of 2 gives 1 − 0.01038 − 0.00062 = 0.989.
-                    Case 20, 21, 22
+                    Case 20, 21, 22, 23 To 26
                         'Find 1 - (1/D)
                         inptArray(id).SubT = Format(FormConfig.Round(1 - (0.00519 * CDbl(nval)) - (0.000155 * CDbl(nval) ^ 2), 3), "0.000")
                 End Select
@@ -503,7 +503,7 @@ Public Class frmThermal
                 ' Standard models: dblXBMat = x'·B, dblXBX = x'·B·x (the variance factor) and
                 ' dblTBX = x'·T (the predicted log value). B is read as a square matrix indexed
                 ' 0..intaBMatY on both sides.
-                Case 20, 21, 22, 202110, 202111              'Valid for all standard models
+                Case 20, 21, 22, 202110, 202111, 23 To 26              'Valid for all standard models
                     For i = 0 To FormConfig.intaBMatY
                         FormConfig.dblXBMat(i) = 0
                         For j = 0 To FormConfig.intaBMatY
@@ -844,7 +844,7 @@ Public Class frmThermal
                     dblYhat = FormConfig.dblVectTX(FormConfig.intNumParms + 1) * Math.Exp(dblTBX)
                     dblLYhat = Math.Log(dblYhat)
 
-                Case 21, 22
+                Case 21, 22, 23 To 26
                     dblYhat = FormConfig.dblVectTX(FormConfig.intNumParms + 1) * Math.Exp(dblTBX)
 
                 Case 202110
@@ -985,7 +985,7 @@ Public Class frmThermal
                     End If
                 ' These models also work in minutes, but the second button is Seconds, so the
                 ' conversion multiplies by 60.
-                Case 21, 22, 2022129
+                Case 21, 22, 2022129, 23 To 26
                     cmdSlow.Text = "Minutes"
                     cmdFast.Text = "Seconds"
                     If cmdFast.Checked Then
@@ -1881,7 +1881,7 @@ Public Class frmThermal
             Case 20, 202110, 202111, 2021131, 2021135, 2021149, 2021177, 2022176, 2023118, 2023151
                 ' Tsc is 60 when hours are shown, so the minute values below are divided by it.
                 FormConfig.AGdat.Tsc = IIf(cmdSlow.Checked, 60, 1)
-            Case 21, 22, 2022129
+            Case 21, 22, 2022129, 23 To 26
                 ' For these models Tsc is 60 when seconds are shown. The branch they reach below
                 ' multiplies by it instead of dividing.
                 FormConfig.AGdat.Tsc = IIf(cmdFast.Checked, 60, 1)
