@@ -478,6 +478,7 @@ Public Class frmThermal
             End Select
             Return True
         Catch ex As Exception
+            ErrorBuilder = New StringBuilder
             ErrorBuilder.AppendLine("Error occurred while calculating Vectors! Unable to process request.")
             ErrorBuilder.AppendLine("Description: " & ex.Message.ToString)
             MessageBox.Show(ErrorBuilder.ToString, "PMP 2026")
