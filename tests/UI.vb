@@ -55,6 +55,12 @@ Public Module UI
         oThread.Start()
         ready.WaitOne()
         mInvoker = oInvoker
+        ' The test domain is unloaded at the end of the run; a thread still in the program's message
+        ' loop could hold that up, so the program is ended first.
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub(s, e)
+                                                             oInvoker.BeginInvoke(New MethodInvoker(AddressOf Application.Exit))
+                                                             oThread.Join(5000)
+                                                         End Sub
     End Sub
 
     Public Sub Run(ByVal action As Action)
