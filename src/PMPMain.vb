@@ -211,7 +211,7 @@ Partial Public Class PMPMain
     Private Sub ShowDateTime(ByVal sender As Object, ByVal e As System.EventArgs) Handles PMPTimer.Tick
         PMPDate.Text = Now.ToString("d MMMM yyyy")
         PMPTime.Text = Now.ToLongTimeString
-        If panelSplash.Visible AndAlso Not PMPSplash.ClientRectangle.Contains(PMPSplash.PointToClient(Cursor.Position)) Then
+        If panelSplash.Visible AndAlso Not PMPSplash.ClientRectangle.Contains(PMPSplash.PointToClient(System.Windows.Forms.Cursor.Position)) Then
             FadeAway += 1
             If FadeAway >= 15 Then panelSplash.Visible = False
         End If
