@@ -79,6 +79,7 @@ Partial Class DataInputList
         'cb
         '
         Me.cb.Dock = System.Windows.Forms.DockStyle.Left
+        Me.cb.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cb.FormattingEnabled = True
         Me.cb.Location = New System.Drawing.Point(0, 0)
         Me.cb.Name = "cb"

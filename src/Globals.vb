@@ -109,7 +109,7 @@ Public Class PMPPrint
             rect.Height = (rect.Width * (PMPImage.Height / PMPImage.Width))
         End If
 
-        e.Graphics.DrawImage(PMPImage, rect, PMPImage.GetBounds(GraphicsUnit.Pixel), GraphicsUnit.Pixel)
+        e.Graphics.DrawImage(PMPImage, rect)
 
     End Sub
 

@@ -582,6 +582,8 @@ Partial Public Class PMPMain
             Exit Sub
         End If
         Try
+            ' Pending paints run first, so a menu that was just closed is not in the snapshot.
+            Application.DoEvents()
             oForm.Refresh()
             Dim oBounds As Rectangle = oForm.RectangleToScreen(oForm.ClientRectangle)
             Dim oImage As New Bitmap(oBounds.Width, oBounds.Height)

@@ -279,9 +279,10 @@ Partial Public Class frmCooling
                 .BackColor = Color.FromArgb(CInt(oXML.InputControl))
             End With
             ' The Yes and No buttons share one panel, so they form one exclusive group with Yes
-            ' checked by default. Both are placed just below the label's height.
+            ' checked by default. Both are placed just below the label's height, No to the right
+            ' of Yes's width, since Mono gives an AutoSize button its default width.
             rdoYes = New RadioButton() : rdoYes.Text = "Yes" : rdoYes.Name = "rdoInactivationYes" : rdoYes.AutoSize = True : rdoYes.Location = New Point(0, lblInactivation.Height + 3) : rdoYes.Checked = True
-            rdoNo = New RadioButton() : rdoNo.Text = "No" : rdoNo.Name = "rdoInactivationNo" : rdoNo.AutoSize = True : rdoNo.Location = New Point(60, lblInactivation.Height + 3)
+            rdoNo = New RadioButton() : rdoNo.Text = "No" : rdoNo.Name = "rdoInactivationNo" : rdoNo.AutoSize = True : rdoNo.Location = New Point(rdoYes.Right + 6, lblInactivation.Height + 3)
 
             pnlInactivation.Controls.Add(lblInactivation)
             pnlInactivation.Controls.Add(rdoYes)

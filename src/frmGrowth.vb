@@ -162,6 +162,8 @@ Public Class frmGrowth
         End If
 
         ' 202501 shows only a disabled No Lag button; the other closed-form models hide No Lag.
+        ' Every other model gets back the Lag button and the No Lag state that 202501 took away.
+        cmdLag.Visible = True : cmdNoLag.Enabled = cmdLag.Checked
         Select Case intModelID
             Case 202501
                 cmdLag.Visible = False : cmdNoLag.Visible = True : cmdNoLag.Enabled = False

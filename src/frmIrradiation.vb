@@ -157,6 +157,8 @@ Public Class frmIrradiation
                 inptArray(i).ControlTip.SetToolTip(inptArray(i).nud, "Please enter value between " & FormConfig.InputControl(i).MinValue & " to " & FormConfig.InputControl(i).MaxValue)
 
             Next
+            ' The group grows to hold a third input, which would otherwise lie under the note.
+            InptControls.Height = Math.Max(173, PositionControl(inptArray, FormConfig.TotalInputControls) + 6)
 
         Catch ex As Exception
             ErrorBuilder = New Text.StringBuilder

@@ -133,6 +133,13 @@ Public Class GrowthTests
                    Dim f As frmGrowth = Open("mnuBrothCultureAeromonasHydrophila")
                    f.cboSelectModel.SelectedItem = "Bacillus cereus (Broth Culture)"
                    Assert.Equal("1", f.FormConfig.MenuOption.ID)
+                   ' 202501 takes the Lag button away and disables No Lag; the next model gives them back.
+                   f.cboSelectModel.SelectedItem = "Salmonella Typhimurium - Ground Chicken (Microflora)"
+                   f.cmdCalculate.PerformClick()
+                   Assert.False(f.cmdLag.Visible OrElse f.cmdNoLag.Enabled)
+                   f.cboSelectModel.SelectedItem = "Bacillus cereus (Broth Culture)"
+                   f.cmdCalculate.PerformClick()
+                   Assert.True(f.cmdLag.Visible AndAlso f.cmdNoLag.Enabled)
                    f.btnAnaerobic.Checked = True
                    Assert.Equal("13", f.FormConfig.MenuOption.ID)
                    Assert.StartsWith("Anaerobic Growth: Bacillus cereus", f.Text)

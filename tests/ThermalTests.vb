@@ -254,8 +254,12 @@ Public Class ThermalTests
         UI.Run(Sub()
                    Dim f = Open(oMain.mnuListeriaMonocytogenesInGroundBeefSousvide)
                    Ins(f)(0).Val = temp
-                   f.InptControls.Controls.OfType(Of PMP.DataInputList).Single.cb.SelectedIndex = lae
+                   Dim cb = f.InptControls.Controls.OfType(Of PMP.DataInputList).Single.cb
+                   cb.SelectedIndex = lae
+                   ' The list takes only its own items: a typed value leaves the choice shown.
+                   cb.Text = "2500"
                    f.cmdCalculate.PerformClick()
+                   Assert.Equal(cb.Items(lae), cb.Text)
                    Assert.Equal(dValue, Row(f, 0, "colLog"), 6)
                    Assert.Equal(Format(5 * dValue, "0.0"), Out(f).Val)
                    f.Close()
