@@ -124,6 +124,7 @@ Public Class DataLevels
 		End Get
 		Set(ByVal value As Color)
 			bclrTitle = value
+			lblTitle.BackColor = value
 		End Set
 	End Property
 
