@@ -761,35 +761,49 @@ Public Class XMLClass
             ' those under Formcontrols. With no match nothing changes.
             oNodes.Value = oValue
             mXMLDocument.Save(XMLFile)
+            Return True
         Catch ex As Exception
         End Try
-        ' The result is always False and exceptions are swallowed, so callers cannot tell
-        ' whether the save happened.
+        ' The result is True only when the save happened. Exceptions are swallowed and give
+        ' False.
         Return False
     End Function
     Public Function UpdateChartConfig(ByVal oParameters As GraphParameters) As Boolean
+        Dim oUndo As New List(Of Action)
         Try
             'Chart Properties
             Dim oChartProp As XElement = (From oP In mXMLDocument.Descendants("ChartArea") Select oP).First
             ' Edits go into the in-memory document before Save. If a later step throws, for
-            ' example First on a SeriesID with no series element, the earlier edits stay
-            ' unsaved in memory and the next save of any kind writes them.
+            ' example First on a SeriesID with no series element, the earlier edits are
+            ' restored in the Catch below.
+            oUndo.Add(KeepValue(oChartProp.Element("BackColor")))
             oChartProp.Element("BackColor").Value = oParameters.BackColor
+            oUndo.Add(KeepValue(oChartProp.Element("BackSecondaryColor")))
             oChartProp.Element("BackSecondaryColor").Value = oParameters.BackSecondaryColor
 
             'DataSeries Properties
             For Each oItem As SeriesParameters In oParameters.SeriesParams
                 Dim oSeries = (From oP In mXMLDocument.Descendants("series") Where oP.@id = oItem.SeriesID Select oP).First
+                oUndo.Add(KeepValue(oSeries.Element("Color")))
                 oSeries.Element("Color").Value = oItem.SeriesColor
+                oUndo.Add(KeepValue(oSeries.Element("BorderWidth")))
                 oSeries.Element("BorderWidth").Value = oItem.BorderWidth
             Next
 
 
             mXMLDocument.Save(XMLFile)
+            Return True
         Catch ex As Exception
+            For i As Integer = oUndo.Count - 1 To 0 Step -1
+                oUndo(i).Invoke()
+            Next
         End Try
-        ' The result is always False, whatever happened above.
+        ' The result is False when any step above failed.
         Return False
+    End Function
+    Private Function KeepValue(ByVal oElement As XElement) As Action
+        Dim sValue As String = oElement.Value
+        Return Sub() oElement.Value = sValue
     End Function
     Public Sub SaveFormSize(ByVal sSize As String)
         Dim oMenus = (From oP In mXMLDocument.Descendants("Menu") Where oP.@Id = mModelID Select oP).First
