@@ -274,7 +274,7 @@ Public Class frmBotulinum
         ' CalculateModel then skips the graph.
         Calculate = False
 
-        SetVectors()
+        If Not SetVectors() Then Exit Function
 
         'initialize variables
         dblXBX = 0.0
@@ -364,6 +364,7 @@ Public Class frmBotulinum
                     FormConfig.dblVectX(y) = FormConfig.dblVectX(y) * FormConfig.dblVectTX(CInt(FormConfig.intaSubScr(y, x)))
                 Next
             Next
+            SetVectors = True
         Catch ex As Exception
             ErrorBuilder = New System.Text.StringBuilder
             ErrorBuilder.AppendLine("Error occurred while building the Vectors!")
@@ -599,6 +600,7 @@ Public Class frmBotulinum
 
     Private Sub HideGraphPointsData()
         PointsPanel.Visible = False
+        FreezePoint = False
         FormMessages.Text = PreviousMessage
         LOGSeriesLabel.Text = String.Empty
     End Sub
@@ -657,10 +659,11 @@ Public Class frmBotulinum
         HideGraphPointsData()
         Try
             'find model ID from script
-            intModelID = oXML.ChangeModel(cboSelectModel.Text, "botulinum", "none")
+            Dim newModelID As Integer = oXML.ChangeModel(cboSelectModel.Text, "botulinum", "none")
             ' FormConfig is replaced only when the new profile is configured. Otherwise the
             ' previous model's controls stay in place.
             If oXML.ConfigureForm() Then
+                intModelID = newModelID
                 FormConfig = New FormEntity
                 FormConfig = oXML.FormProfile
                 FormatForm()
