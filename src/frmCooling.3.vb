@@ -174,7 +174,7 @@ Partial Public Class frmCooling
                             ReDim FormConfig.dblOld(1 * 5)
 
                         Else
-                            FormConfig.dblTTS(z, 3) = FormConfig.dblTTS(z - 1, 3) + intL(FormConfig.dblTTS(z - 1, 0), FormConfig.dblTTS(z, 0), FormConfig.dblal, FormConfig.dblbl, FormConfig.dblag, FormConfig.dblbg, FormConfig.dblTmin, FormConfig.dblTMax, FormConfig.dblTTS(z - 1, 0), FormConfig.dblTTS(z - 1, 0), FormConfig.dblTTS(z, 2), FormConfig.dblTTS(z, 2), FormConfig.dblTTS(z - 1, 1), FormConfig.dblTTS(z - 1, 1), FormConfig.dblpdcfu, FormConfig.dblTTS(z, 6))
+                            FormConfig.dblTTS(z, 3) = FormConfig.dblTTS(z - 1, 3) + intL(FormConfig.dblTTS(z - 1, 0), FormConfig.dblTTS(z, 0), FormConfig.dblal, FormConfig.dblbl, FormConfig.dblag, FormConfig.dblbg, FormConfig.dblTmin, FormConfig.dblTMax, FormConfig.dblTTS(z - 1, 0), FormConfig.dblTTS(z, 0), FormConfig.dblTTS(z, 2), FormConfig.dblTTS(z, 2), FormConfig.dblTTS(z - 1, 1), FormConfig.dblTTS(z, 1), FormConfig.dblpdcfu, FormConfig.dblTTS(z, 6))
 
                             For p As Integer = 1 To FormConfig.intaBMatY + 1
                                 ' Gradient entries accumulate across rows, matching the running
