@@ -751,10 +751,7 @@ GraphError:
     'Parameters: temp in Celcius
     'Return: maximum growth rate
     '''''''''''''''''''''''''''''''''''''''''''''''''''''
-    Public Function M202502_MaxGrowthRate(ByVal temp As Integer) As Double
-        ' The temp parameter is an Integer, so a Double temperature from the caller is rounded to
-        ' whole degrees, halves to even, before these limits are tested; 13.4 °C becomes 13 and
-        ' gives 0, while 13.6 °C becomes 14 and grows.
+    Public Function M202502_MaxGrowthRate(ByVal temp As Double) As Double
         If (temp > 50.6) Then
             'No growth above the maximum growth temperature.
             M202502_MaxGrowthRate = 0.0

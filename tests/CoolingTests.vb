@@ -95,6 +95,7 @@ Public Class CoolingTests
     ' 2024321 at 30 C: mu = ln10 (0.05042 19.853)^2 (1 - e^(0.2381 (30 - 52.978))) = 2.2975, q0 0.00699; 4 h: 1.84.
     ' 202502 at 30 C: k = 0.00243 16.5^2 (1 - e^(0.41 (30 - 50.6))) = 0.6614; dormant D = D0 e^(-0.01 k t),
     ' active A = (0.01 / 1.01) D0 (e^(k t) - e^(-0.01 k t)); 12 h from D0 10: log10(A + D) - 1 = 1.46.
+    ' At 30.4 C k = 0.00243 16.9^2 (1 - e^(0.41 (30.4 - 50.6))) = 0.6939, and 12 h give 1.62.
     ' 202503 at 30 C, salt 1, nitrate 50, no inactivation: mu0 = 5.8949, Tmin = 9.4824, T0 = 47.411,
     ' Tmax 50.543, mu = 2.0058, Q0 = ln 0.005628; 4 h: 1.26.
     <Theory>
@@ -104,6 +105,7 @@ Public Class CoolingTests
     <InlineData("mnuCoolingClostridiumPerfringensCookedPork", 30, 4, "1.25")>
     <InlineData("tsCClostridiumPerfringensUncuredBeef", 30, 4, "1.84")>
     <InlineData("mnuClostridiumPerfringensCookedCuredPork", 30, 12, "1.46")>
+    <InlineData("mnuClostridiumPerfringensCookedCuredPork", 30.4, 12, "1.62")>
     <InlineData("mnuCoolingClostridiumPerfringensBeefCooked", 30, 4, "1.26")>
     Public Sub GrowthAtAConstantTemperatureFollowsTheModelEquation(ByVal name As String, ByVal temp As Double, ByVal span As Double, ByVal growth As String)
         Dim oMain = UI.Main
