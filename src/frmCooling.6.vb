@@ -341,7 +341,7 @@ Partial Public Class frmCooling
 
     Private Sub LoadHyperlink(ByVal sender As Object, ByVal e As System.EventArgs) Handles Publications.DoubleClick
         Try
-            Dim ShowReferences As New frmNolag
+            Using ShowReferences As New frmNolag
             With ShowReferences
                 .Text = Me.Text & " [Publications Available]"
                 .AdditionalInformation.Text = Me.Publications.Text
@@ -350,6 +350,7 @@ Partial Public Class frmCooling
                 .Height = 328
                 .ShowDialog()
             End With
+            End Using
         Catch ex As Exception
 
         End Try
@@ -362,13 +363,17 @@ Partial Public Class frmCooling
     Private Sub LoadAdditional(ByVal sender As Object, ByVal e As System.EventArgs) Handles AdditionalInformation.DoubleClick
         Dim AdditionalInfo As String = "PmaxTau.rtf"
         Try
-            Dim AdditionalResource As New frmNolag
+            Using AdditionalResource As New frmNolag
             AdditionalResource.AdditionalInformation.LoadFile(oXML.ReturnPublication(AdditionalInfo))
             AdditionalResource.FormMessages.Text = oXML.ReturnPublication(AdditionalInfo)
             AdditionalResource.Text = "Cooling Model - Additional information"
             AdditionalResource.ShowDialog()
+            End Using
         Catch ex As Exception
-
+            ErrorBuilder = New StringBuilder
+            ErrorBuilder.AppendLine("Unable to load additional information.")
+            ErrorBuilder.AppendLine(ex.Message)
+            MessageBox.Show(ErrorBuilder.ToString, "PMP 2026")
         End Try
     End Sub
 
@@ -484,7 +489,10 @@ Partial Public Class frmCooling
                 Process.Start(oXML.RetrieveReference("mnuReferencesPublicationsList").URLName & FormConfig.Publications.ReferenceID)
             End If
         Catch ex As Exception
-
+            ErrorBuilder = New StringBuilder
+            ErrorBuilder.AppendLine("Unable to open the model publication.")
+            ErrorBuilder.AppendLine(ex.Message)
+            MessageBox.Show(ErrorBuilder.ToString, "PMP 2026")
         End Try
         ' The cursor and message are restored after the Try, so they come back even if opening
         ' fails.
