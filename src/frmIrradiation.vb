@@ -573,13 +573,14 @@ Public Class frmIrradiation
     End Sub
     Private Sub LoadHyperlink(ByVal sender As Object, ByVal e As EventArgs) Handles Publications.DoubleClick
         Try
-            Dim AddInfo As New frmNolag
+            Using AddInfo As New frmNolag
             AddInfo.Text = Me.Text & " [Publications Available]"
             AddInfo.AdditionalInformation.Text = Publications.Text
             AddInfo.FormMessages.Text = FormConfig.MenuOption.FormText & " Publications available"
             AddInfo.Width = 774
             AddInfo.Height = 328
             AddInfo.ShowDialog()
+            End Using
         Catch ex As Exception
         End Try
     End Sub
@@ -589,11 +590,12 @@ Public Class frmIrradiation
     Private Sub LoadAdditional(ByVal sender As Object, ByVal e As EventArgs) Handles kGyValueTreatment.DoubleClick
         Dim aux As String = "IrrNote.rtf"
         Try
-            Dim AddInfo As New frmNolag
+            Using AddInfo As New frmNolag
             AddInfo.AdditionalInformation.LoadFile(oXML.ReturnPublication(aux))
             AddInfo.FormMessages.Text = oXML.ReturnPublication(aux)
             AddInfo.Text = "Irradiation Model - Additional information"
             AddInfo.ShowDialog()
+            End Using
         Catch ex As Exception
         End Try
     End Sub
