@@ -2246,8 +2246,9 @@ Public Class frmThermal
             groupFormat.Visible = False
             HideGraphPointsData()
             Try
-                intModelID = oXML.ChangeModel(cboSelectModel.Text, "thermal", "none")
+                Dim newModelID As Integer = oXML.ChangeModel(cboSelectModel.Text, "thermal", "none")
                 If oXML.ConfigureForm() Then
+                    intModelID = newModelID
                     FormConfig = New FormEntity
                     FormConfig = oXML.FormProfile
                     Call FormatForm()

@@ -457,10 +457,11 @@ Partial Public Class frmCooling
             Me.groupFormat.Visible = False
             Call HideGraphPointsData()
             Try
-                intModelID = oXML.ChangeModel(cboSelectModel.Text, "cooling", "none")
+                Dim newModelID As Integer = oXML.ChangeModel(cboSelectModel.Text, "cooling", "none")
                 ' FormConfig is replaced only when the cooling configuration loads; otherwise the
                 ' old profile stays.
                 If oXML.ConfigureCool Then
+                    intModelID = newModelID
                     Me.FormConfig = New FormEntity
                     Me.FormConfig = oXML.FormProfile
                     FormatForm()

@@ -1439,10 +1439,11 @@ Public Class frmGrowth
         groupModel.Visible = False
         Call HideGraphPointsData()
 
-        intModelID = oXML.ChangeModelType(CType(CType(xChecked.FirstOrDefault, RadioButton).Text, String).ToLower, cboSelectModel.Text)
-        oXML.ModelID = CType(intModelID, String)
+        Dim newModelID As Integer = oXML.ChangeModelType(CType(CType(xChecked.FirstOrDefault, RadioButton).Text, String).ToLower, cboSelectModel.Text)
+        oXML.ModelID = CType(newModelID, String)
 
         If oXML.ConfigureForm Then
+            intModelID = newModelID
             FormConfig = New FormEntity
             FormConfig = oXML.FormProfile
             FormConfig.Atmosphere = FormConfig.MenuOption.MenuClass
@@ -1459,8 +1460,9 @@ Public Class frmGrowth
         Call HideGraphPointsData()
 
         Try
-            intModelID = oXML.ChangeModel(cboSelectModel.Text, "growth", FormConfig.MenuOption.MenuClass)
+            Dim newModelID As Integer = oXML.ChangeModel(cboSelectModel.Text, "growth", FormConfig.MenuOption.MenuClass)
             If oXML.ConfigureForm Then
+                intModelID = newModelID
                 FormConfig = New FormEntity
                 FormConfig = oXML.FormProfile
                 FormConfig.Atmosphere = FormConfig.MenuOption.MenuClass
