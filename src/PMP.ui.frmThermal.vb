@@ -2173,8 +2173,6 @@ Public Class frmThermal
 
     ''' <summary>
     ''' The first click only reveals the points panel. Later clicks toggle freezing.
-    ''' HideGraphPointsData does not reset FreezePoint, so a frozen state carries over the next time
-    ''' the panel is shown.
     ''' </summary>
     Private Sub FreezePoints(ByVal sender As Object, ByVal e As System.EventArgs) Handles ModelChart.Click
         If Not PointsPanel.Visible Then
@@ -2204,6 +2202,7 @@ Public Class frmThermal
 
     Private Sub HideGraphPointsData()
         Me.PointsPanel.Visible = False
+        FreezePoint = False
         Me.FormMessages.Text = PreviousMessage
         LOGSeriesLabel.Text = String.Empty
     End Sub

@@ -331,6 +331,7 @@ Partial Public Class frmCooling
 
     Private Sub HideGraphPointsData()
         PointsPanel.Visible = False
+        FreezePoint = False
         FormMessages.Text = PreviousMessage
         LOGSeriesLabel.Text = String.Empty
     End Sub

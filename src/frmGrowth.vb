@@ -1406,6 +1406,7 @@ Public Class frmGrowth
     ''' </summary>
     Private Sub HideGraphPointsData()
         PointsPanel.Visible = False
+        FreezePoint = False
         FormMessages.Text = PreviousMessage
         LOGSeriesLabel.Text = String.Empty
     End Sub

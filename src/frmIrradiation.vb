@@ -564,7 +564,7 @@ Public Class frmIrradiation
     End Sub
     Private Sub HideGraphPointsData()
         PointsPanel.Visible = False
-
+        FreezePoint = False
         FormMessages.Text = PreviousMessage
         LOGSeriesLabel.Text = String.Empty
     End Sub

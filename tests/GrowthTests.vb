@@ -202,6 +202,13 @@ Public Class GrowthTests
                    Raise(f.ModelChart, "OnClick", EventArgs.Empty)
                    Raise(f.ModelChart, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0))
                    Assert.Equal(shown, f.LOGSeriesLabel.Text)
+                   ' A changed input hides the panel and ends the freeze, so the panel shown again
+                   ' follows the mouse.
+                   Inputs(f)(1).nud.Value -= 0.5D
+                   f.cmdCalculate.PerformClick()
+                   Raise(f.ModelChart, "OnClick", EventArgs.Empty)
+                   Raise(f.ModelChart, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, hit.X, hit.Y, 0))
+                   Assert.StartsWith("At time 0.00 Hours, log CFU/ml = 3.0", f.LOGSeriesLabel.Text)
                    CloseAll()
                End Sub)
     End Sub
