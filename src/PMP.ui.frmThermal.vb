@@ -2219,13 +2219,14 @@ Public Class frmThermal
     Private Sub LoadHyperlink(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Publications.DoubleClick
         'Show the publications in a new dialog
         Try
-            Dim laAddInfo As New frmNolag
+            Using laAddInfo As New frmNolag
             laAddInfo.Text = Me.Text & " [Publications Available]"
             laAddInfo.AdditionalInformation.Text = Me.Publications.Text
             laAddInfo.FormMessages.Text = FormConfig.MenuOption.FormText & " Publications available"
             laAddInfo.Width = 774
             laAddInfo.Height = 328
             laAddInfo.ShowDialog()
+            End Using
         Catch ex As Exception
 
         End Try

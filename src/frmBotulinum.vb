@@ -215,24 +215,26 @@ Public Class frmBotulinum
     Private Sub LoadAdditional(ByVal sender As Object, ByVal e As EventArgs) Handles AdditionalInformation.DoubleClick
         Dim iniFile As String = "PmaxTau.rtf"
         Try
-            Dim ai As New frmNolag
+            Using ai As New frmNolag
             ai.AdditionalInformation.LoadFile(oXML.ReturnPublication(iniFile))
             ai.FormMessages.Text = oXML.ReturnPublication(iniFile)
             ai.Text = "Botulinum Model - Additional information"
             ai.ShowDialog()
+            End Using
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub LoadHyperlink(ByVal sender As Object, ByVal e As EventArgs) Handles Publications.DoubleClick
         Try
-            Dim ai As New frmNolag
+            Using ai As New frmNolag
             ai.Text = Me.Text & " Publications Available"
             ai.AdditionalInformation.Text = Publications.Text
             ai.FormMessages.Text = "Publications available"
             ai.Width = 774
             ai.Height = 328
             ai.ShowDialog()
+            End Using
         Catch ex As Exception
         End Try
     End Sub

@@ -1419,7 +1419,7 @@ Public Class frmGrowth
 #Region "Buttons"
     Private Sub LoadHyperlink(ByVal sender As Object, ByVal e As System.EventArgs) Handles Publications.DoubleClick
         Try
-            Dim PubForm As New frmNolag
+            Using PubForm As New frmNolag
             PubForm.Text = Me.Text & " [Publications Available]"
             PubForm.AdditionalInformation.Text = Publications.Text
 
@@ -1427,6 +1427,7 @@ Public Class frmGrowth
             PubForm.Width = 774
             PubForm.Height = 328
             PubForm.ShowDialog()
+            End Using
         Catch
         End Try
     End Sub
