@@ -2353,6 +2353,10 @@ Public Class frmThermal
                 Process.Start(oXML.RetrieveReference("mnuReferencesPublicationsList").URLName & FormConfig.Publications.ReferenceID)
             End If
         Catch ex As Exception
+            ErrorBuilder = New StringBuilder
+            ErrorBuilder.AppendLine("Unable to open the model publication.")
+            ErrorBuilder.AppendLine(ex.Message)
+            MessageBox.Show(ErrorBuilder.ToString, "PMP 2026")
         End Try
         Me.Cursor = oWait
         PMPMain.MessageLabel.Text = PreviousMessage

@@ -222,6 +222,10 @@ Public Class frmBotulinum
             ai.ShowDialog()
             End Using
         Catch ex As Exception
+            ErrorBuilder = New System.Text.StringBuilder
+            ErrorBuilder.AppendLine("Unable to load additional information.")
+            ErrorBuilder.AppendLine(ex.Message)
+            MessageBox.Show(ErrorBuilder.ToString, "PMP 2026")
         End Try
     End Sub
 
@@ -688,12 +692,15 @@ Public Class frmBotulinum
         Try
             PMPMain.MessageLabel.Text = "Loading model publication..."
             ' A numeric ReferenceID has no online entry, so nothing is opened. Errors are
-            ' swallowed so the cursor and message below are always restored.
+            ' caught so the cursor and message below are always restored.
             If Not IsNumeric(FormConfig.Publications.ReferenceID) Then
                 System.Diagnostics.Process.Start(oXML.RetrieveReference("mnuReferencesPublicationsList").URLName & FormConfig.Publications.ReferenceID)
             End If
         Catch ex As Exception
-
+            ErrorBuilder = New System.Text.StringBuilder
+            ErrorBuilder.AppendLine("Unable to open the model publication.")
+            ErrorBuilder.AppendLine(ex.Message)
+            MessageBox.Show(ErrorBuilder.ToString, "PMP 2026")
         End Try
         Me.Cursor = CType(idxcursor, Cursor)
         PMPMain.MessageLabel.Text = PreviousMessage

@@ -1577,11 +1577,15 @@ Public Class frmGrowth
         Try
             PMPMain.MessageLabel.Text = "Loading model publication..."
             If Not IsNumeric(FormConfig.Publications.ReferenceID) Then
-                ' Opens the reference list address with this ID appended. Failures are swallowed,
+                ' Opens the reference list address with this ID appended. Failures are reported,
                 ' and the cursor and status are restored below.
                 System.Diagnostics.Process.Start(oXML.RetrieveReference("mnuReferencesPublicationsList").URLName & FormConfig.Publications.ReferenceID)
             End If
-        Catch
+        Catch ex As Exception
+            ErrorBuilder = New System.Text.StringBuilder
+            ErrorBuilder.AppendLine("Unable to open the model publication.")
+            ErrorBuilder.AppendLine(ex.Message)
+            MessageBox.Show(ErrorBuilder.ToString, "PMP 2026")
         End Try
         Me.Cursor = prevCursor
         PMPMain.MessageLabel.Text = PreviousMessage
@@ -1620,7 +1624,11 @@ Public Class frmGrowth
             ' Opened modeless, unlike the publications dialog in LoadHyperlink.
             LagForm.AdditionalInformation.LoadFile(oXML.ReturnPublication("Lag.rtf"))
             LagForm.Show()
-        Catch
+        Catch ex As Exception
+            ErrorBuilder = New System.Text.StringBuilder
+            ErrorBuilder.AppendLine("Unable to load additional information.")
+            ErrorBuilder.AppendLine(ex.Message)
+            MessageBox.Show(ErrorBuilder.ToString, "PMP 2026")
         End Try
     End Sub
 #End Region

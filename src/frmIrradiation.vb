@@ -597,6 +597,10 @@ Public Class frmIrradiation
             AddInfo.ShowDialog()
             End Using
         Catch ex As Exception
+            ErrorBuilder = New Text.StringBuilder
+            ErrorBuilder.AppendLine("Unable to load additional information.")
+            ErrorBuilder.AppendLine(ex.Message)
+            MessageBox.Show(ErrorBuilder.ToString, "PMP 2026")
         End Try
     End Sub
     Private Sub ShowTip(ByVal sender As Object, ByVal e As EventArgs) Handles kGyValueTreatment.MouseEnter
@@ -677,6 +681,10 @@ Public Class frmIrradiation
                 Process.Start(oXML.RetrieveReference("mnuReferencesPublicationsList").URLName & FormConfig.Publications.ReferenceID)
             End If
         Catch ex As Exception
+            ErrorBuilder = New Text.StringBuilder
+            ErrorBuilder.AppendLine("Unable to open the model publication.")
+            ErrorBuilder.AppendLine(ex.Message)
+            MessageBox.Show(ErrorBuilder.ToString, "PMP 2026")
         End Try
         ' The restore sits after the Try block, so it runs even when Process.Start fails.
         Me.Cursor = Cursor
