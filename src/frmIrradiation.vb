@@ -235,7 +235,7 @@ Public Class frmIrradiation
 
         CalculateIrradiation = False
         Try
-            SetVectors()
+            If Not SetVectors() Then Exit Function
             ' The totals below accumulate with +=, so they must be zeroed before every
             ' calculation. GraphData repeats this reset for each point.
             dblXBX = 0
