@@ -670,7 +670,6 @@ Public Class frmBotulinum
             ' previous model's controls stay in place.
             If oXML.ConfigureForm() Then
                 intModelID = newModelID
-                FormConfig = New FormEntity
                 FormConfig = oXML.FormProfile
                 FormatForm()
             End If

@@ -463,7 +463,6 @@ Partial Public Class frmCooling
                 ' old profile stays.
                 If oXML.ConfigureCool Then
                     intModelID = newModelID
-                    Me.FormConfig = New FormEntity
                     Me.FormConfig = oXML.FormProfile
                     FormatForm()
                 End If

@@ -1441,12 +1441,11 @@ Public Class frmGrowth
         groupModel.Visible = False
         Call HideGraphPointsData()
 
-        Dim newModelID As Integer = oXML.ChangeModelType(CType(CType(xChecked.FirstOrDefault, RadioButton).Text, String).ToLower, cboSelectModel.Text)
+        Dim newModelID As Integer = oXML.ChangeModelType(xChecked.FirstOrDefault.Text.ToLower, cboSelectModel.Text)
         oXML.ModelID = CType(newModelID, String)
 
         If oXML.ConfigureForm Then
             intModelID = newModelID
-            FormConfig = New FormEntity
             FormConfig = oXML.FormProfile
             FormConfig.Atmosphere = FormConfig.MenuOption.MenuClass
             cboSelectModel.DataSource = oXML.RetrieveComboData("growth", FormConfig.MenuOption.MenuClass)
@@ -1465,7 +1464,6 @@ Public Class frmGrowth
             Dim newModelID As Integer = oXML.ChangeModel(cboSelectModel.Text, "growth", FormConfig.MenuOption.MenuClass)
             If oXML.ConfigureForm Then
                 intModelID = newModelID
-                FormConfig = New FormEntity
                 FormConfig = oXML.FormProfile
                 FormConfig.Atmosphere = FormConfig.MenuOption.MenuClass
                 Call FormatForm()
@@ -1616,7 +1614,7 @@ Public Class frmGrowth
         End If
     End Function
     Private Sub OpenPublication(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles Publications.LinkClicked
-        System.Diagnostics.Process.Start(CType(e.LinkText, String))
+        System.Diagnostics.Process.Start(e.LinkText)
     End Sub
     Private Sub LoadInformation(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdFAQLag.Click
         Try

@@ -503,7 +503,7 @@ Public Class frmIrradiation
                         ' the limits, so the UCL gives the lower end of the range and the LCL the
                         ' upper end. With Option Strict Off, the formatted strings are converted
                         ' back to numbers for the subtraction.
-                        LOGSeriesLabel.Text = "A dose of " & row("colHours") & " " & inptArray(1).lblTitle.Text.Replace(CStr(":"), "") & " yields a change in log10 cfu/g of " & FormConfig.dblMPD - lcolLog & " " & " [Range = " & FormConfig.dblMPD - lcolUCL & " - " & FormConfig.dblMPD - lcolLCL & "]"
+                        LOGSeriesLabel.Text = "A dose of " & row("colHours") & " " & inptArray(1).lblTitle.Text.Replace(":", "") & " yields a change in log10 cfu/g of " & FormConfig.dblMPD - lcolLog & " " & " [Range = " & FormConfig.dblMPD - lcolUCL & " - " & FormConfig.dblMPD - lcolLCL & "]"
                         Exit For
                     End If
                 Next
@@ -655,7 +655,6 @@ Public Class frmIrradiation
             ' FormConfig is replaced by the newly loaded profile before FormatForm rebuilds the
             ' controls from it.
             If oXML.ConfigureForm Then
-                FormConfig = New FormEntity
                 FormConfig = oXML.FormProfile
                 FormatForm()
             End If

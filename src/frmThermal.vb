@@ -2249,7 +2249,6 @@ Public Class frmThermal
                 Dim newModelID As Integer = oXML.ChangeModel(cboSelectModel.Text, "thermal", "none")
                 If oXML.ConfigureForm() Then
                     intModelID = newModelID
-                    FormConfig = New FormEntity
                     FormConfig = oXML.FormProfile
                     Call FormatForm()
                 End If
