@@ -62,9 +62,9 @@ Partial Public Class frmCooling
             dblPreTime = FormConfig.dblTTS(i, 0)
 
             ' Outside Tmin..Tmax the rate is 0, and both Q and the count are carried forward
-            ' unchanged. So the inactivation term is only applied on rows where growth is also
-            ' positive.
-            If dblQ > 0 Then
+            ' unchanged, except that at or above Tmax the count still takes the inactivation term
+            ' when it is included.
+            If dblQ > 0 Or (_bolIncludeInactivation And lastQ >= M202503_Tmax()) Then
 
                 dblQ1 = M202503_QByRK4(DArrayQ(i - 1), dblQ, dblDeltaT)
                 ' mu, the previous row's Q, and this row's temperature and time stay fixed across

@@ -156,6 +156,11 @@ Public Class CoolingTests
                    f = Open("mnuCoolingClostridiumPerfringensBeefCooked")
                    Import(f, Steady("Time,Temp C", 30, 4))
                    Assert.Equal("0.90", Calculate(f))
+                   ' Above Tmax = 50.543 there is no growth but the inactivation still runs: at
+                   ' 54.4 C theta = e^(1.3812 - 0.3058) = 2.9312, and 2000 steps of 0.0005 h sum
+                   ' b theta t^(b - 1) to 2.570 ln = 1.12 log.
+                   Import(f, Steady("Time,Temp C", 54.4, 1))
+                   Assert.Equal("-1.12", Calculate(f))
                    f.Close()
                End Sub)
     End Sub
