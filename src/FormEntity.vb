@@ -407,10 +407,10 @@ Public Class FormEntity
         DeleteTable("PMP")
         dtPMP = dsPMP.Tables.Add("PMP")
         oCol = New DataColumn("colHours", System.Type.GetType("System.Double"))
-        oCol.Caption = "Log"
+        oCol.Caption = "Time"
         dtPMP.Columns.Add(oCol)
         oCol = New DataColumn("colLog", System.Type.GetType("System.Double"))
-        oCol.Caption = "Time"
+        oCol.Caption = "Log"
         dtPMP.Columns.Add(oCol)
         oCol = New DataColumn("colLCL", System.Type.GetType("System.Double"))
         oCol.Caption = "LCL"
